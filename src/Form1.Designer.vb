@@ -473,7 +473,7 @@ Partial Class Form1
         Me.lbl2trip.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl2trip.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lbl2trip.Location = New System.Drawing.Point(136, 56)
-        Me.lbl2trip.Size = New System.Drawing.Size(24, 12)
+        Me.lbl2trip.Size = New System.Drawing.Size(24, 14)
         Me.lbl2trip.Text = "2000"
         Me.lbl2trip.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -482,7 +482,7 @@ Partial Class Form1
         Me.lbl3pr.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl3pr.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lbl3pr.Location = New System.Drawing.Point(128, 42)
-        Me.lbl3pr.Size = New System.Drawing.Size(32, 12)
+        Me.lbl3pr.Size = New System.Drawing.Size(32, 14)
         Me.lbl3pr.Text = "1500"
         Me.lbl3pr.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -491,7 +491,7 @@ Partial Class Form1
         Me.lblStr.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lblStr.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lblStr.Location = New System.Drawing.Point(128, 28)
-        Me.lblStr.Size = New System.Drawing.Size(32, 12)
+        Me.lblStr.Size = New System.Drawing.Size(32, 14)
         Me.lblStr.Text = "1500"
         Me.lblStr.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -500,7 +500,7 @@ Partial Class Form1
         Me.lbl6x.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl6x.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lbl6x.Location = New System.Drawing.Point(120, 14)
-        Me.lbl6x.Size = New System.Drawing.Size(40, 12)
+        Me.lbl6x.Size = New System.Drawing.Size(40, 14)
         Me.lbl6x.Text = "8*3X's"
         Me.lbl6x.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -509,7 +509,7 @@ Partial Class Form1
         Me.lbl5x.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl5x.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lbl5x.Location = New System.Drawing.Point(120, 0)
-        Me.lbl5x.Size = New System.Drawing.Size(40, 12)
+        Me.lbl5x.Size = New System.Drawing.Size(40, 14)
         Me.lbl5x.Text = "4*3X's"
         Me.lbl5x.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -518,7 +518,7 @@ Partial Class Form1
         Me.lbl4x.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl4x.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lbl4x.Location = New System.Drawing.Point(32, 56)
-        Me.lbl4x.Size = New System.Drawing.Size(40, 12)
+        Me.lbl4x.Size = New System.Drawing.Size(40, 14)
         Me.lbl4x.Text = "2*3X's"
         Me.lbl4x.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -527,7 +527,7 @@ Partial Class Form1
         Me.lblV3x.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lblV3x.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lblV3x.Location = New System.Drawing.Point(32, 42)
-        Me.lblV3x.Size = New System.Drawing.Size(40, 12)
+        Me.lblV3x.Size = New System.Drawing.Size(40, 14)
         Me.lblV3x.Text = "X*100"
         Me.lblV3x.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -536,7 +536,7 @@ Partial Class Form1
         Me.lblV1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lblV1.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.lblV1.Location = New System.Drawing.Point(40, 28)
-        Me.lblV1.Size = New System.Drawing.Size(32, 12)
+        Me.lblV1.Size = New System.Drawing.Size(32, 14)
         Me.lblV1.Text = "1000"
         Me.lblV1.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -545,7 +545,7 @@ Partial Class Form1
         Me.Label13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label13.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label13.Location = New System.Drawing.Point(48, 14)
-        Me.Label13.Size = New System.Drawing.Size(24, 12)
+        Me.Label13.Size = New System.Drawing.Size(24, 14)
         Me.Label13.Text = "50"
         Me.Label13.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -554,7 +554,7 @@ Partial Class Form1
         Me.Label12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label12.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label12.Location = New System.Drawing.Point(48, 0)
-        Me.Label12.Size = New System.Drawing.Size(24, 12)
+        Me.Label12.Size = New System.Drawing.Size(24, 14)
         Me.Label12.Text = "100"
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
@@ -563,7 +563,7 @@ Partial Class Form1
         Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label11.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label11.Location = New System.Drawing.Point(88, 56)
-        Me.Label11.Size = New System.Drawing.Size(48, 12)
+        Me.Label11.Size = New System.Drawing.Size(48, 14)
         Me.Label11.Text = "2 Triples"
         '
         'Label10
@@ -571,7 +571,7 @@ Partial Class Form1
         Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label10.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label10.Location = New System.Drawing.Point(88, 42)
-        Me.Label10.Size = New System.Drawing.Size(40, 12)
+        Me.Label10.Size = New System.Drawing.Size(40, 14)
         Me.Label10.Text = "3 Pairs"
         '
         'Label6
@@ -579,7 +579,7 @@ Partial Class Form1
         Me.Label6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label6.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label6.Location = New System.Drawing.Point(88, 28)
-        Me.Label6.Size = New System.Drawing.Size(48, 12)
+        Me.Label6.Size = New System.Drawing.Size(48, 14)
         Me.Label6.Text = "Straight"
         '
         'Label7
@@ -587,7 +587,7 @@ Partial Class Form1
         Me.Label7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label7.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label7.Location = New System.Drawing.Point(88, 14)
-        Me.Label7.Size = New System.Drawing.Size(40, 12)
+        Me.Label7.Size = New System.Drawing.Size(40, 14)
         Me.Label7.Text = "6 X's"
         '
         'Label8
@@ -595,7 +595,7 @@ Partial Class Form1
         Me.Label8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label8.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label8.Location = New System.Drawing.Point(88, 0)
-        Me.Label8.Size = New System.Drawing.Size(40, 12)
+        Me.Label8.Size = New System.Drawing.Size(40, 14)
         Me.Label8.Text = "5 X's"
         '
         'Label9
@@ -603,7 +603,7 @@ Partial Class Form1
         Me.Label9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label9.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label9.Location = New System.Drawing.Point(8, 56)
-        Me.Label9.Size = New System.Drawing.Size(40, 12)
+        Me.Label9.Size = New System.Drawing.Size(40, 14)
         Me.Label9.Text = "4 X's"
         '
         'Label5
@@ -611,7 +611,7 @@ Partial Class Form1
         Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label5.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label5.Location = New System.Drawing.Point(8, 42)
-        Me.Label5.Size = New System.Drawing.Size(40, 12)
+        Me.Label5.Size = New System.Drawing.Size(40, 14)
         Me.Label5.Text = "3 X's"
         '
         'Label4
@@ -619,7 +619,7 @@ Partial Class Form1
         Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label4.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label4.Location = New System.Drawing.Point(8, 28)
-        Me.Label4.Size = New System.Drawing.Size(40, 12)
+        Me.Label4.Size = New System.Drawing.Size(40, 14)
         Me.Label4.Text = "3 1's"
         '
         'Label3
@@ -627,7 +627,7 @@ Partial Class Form1
         Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label3.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label3.Location = New System.Drawing.Point(8, 14)
-        Me.Label3.Size = New System.Drawing.Size(40, 12)
+        Me.Label3.Size = New System.Drawing.Size(40, 14)
         Me.Label3.Text = "Fives"
         '
         'Label2
@@ -635,7 +635,7 @@ Partial Class Form1
         Me.Label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.Label2.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
         Me.Label2.Location = New System.Drawing.Point(8, 0)
-        Me.Label2.Size = New System.Drawing.Size(40, 12)
+        Me.Label2.Size = New System.Drawing.Size(40, 14)
         Me.Label2.Text = "Ones"
         '
         'pnlWarning
@@ -649,7 +649,7 @@ Partial Class Form1
         Me.lblEntryNote.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.lblEntryNote.ForeColor = System.Drawing.Color.FromArgb(192, 255, 255)
         Me.lblEntryNote.Location = New System.Drawing.Point(8, 0)
-        Me.lblEntryNote.Size = New System.Drawing.Size(176, 12)
+        Me.lblEntryNote.Size = New System.Drawing.Size(176, 14)
         Me.lblEntryNote.Text = "Warning"
         Me.lblEntryNote.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblEntryNote.Visible = False

@@ -1,7 +1,7 @@
 Imports System.IO
 Public Class Form1
 
-    Dim fullappname As String = System.Reflection.Assembly.GetExecutingAssembly.GetName().CodeBase
+    Dim fullappname As String = System.Reflection.Assembly.GetExecutingAssembly.Location
     Dim fullappPath As String = System.IO.Path.GetDirectoryName(fullappname)
     Dim SaveFile As String = fullappPath & "\sav0.txt"
     Dim OptFile As String = fullappPath & "\opt.txt"
