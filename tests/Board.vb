@@ -112,7 +112,7 @@ Public Class Dialogs
             Else
                 Shown.Add(frm.Text)
                 If OnOpen IsNot Nothing Then OnOpen(frm)
-                frm.Close()
+                CType(Ctl(frm, "btnClose"), Button).PerformClick()
             End If
             tmrClose.Start()
         Next

@@ -1,0 +1,70 @@
+''' <summary>Form1's scoring rules (DiceScore through CalcDice): the score and the dice used.</summary>
+Public Class RuleTests
+    Implements IDisposable
+
+    ReadOnly f As Form1
+
+    Public Sub New()
+        DeleteFiles()
+        f = Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Close()
+    End Sub
+
+    Private Sub Check(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)
+        SetDice(f, faces.Select(Function(c) CInt(CStr(c))).ToArray())
+        Dim args() As Object = {0}
+        Assert.Equal(score, CallPrivate(f, "CalcDice", args))
+        Assert.Equal(used, args(0))
+    End Sub
+
+    <Theory>
+    <InlineData("123466", 100, 1)>
+    <InlineData("523466", 50, 1)>
+    <InlineData("115234", 250, 3)>
+    <InlineData("223466", 0, 0)>
+    Public Sub SingleOnesAndFives(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)
+        Check(faces, score, used)
+    End Sub
+
+    <Theory>
+    <InlineData("222346", 200, 3)>
+    <InlineData("555234", 500, 3)>
+    <InlineData("666153", 750, 5)>
+    <InlineData("111234", 1000, 3)>
+    <InlineData("111523", 1050, 4)>
+    Public Sub ThreeOfAKind(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)
+        Check(faces, score, used)
+    End Sub
+
+    <Theory>
+    <InlineData("333326", 600, 4)>
+    <InlineData("111123", 2000, 4)>
+    <InlineData("555512", 1100, 5)>
+    <InlineData("444442", 1600, 5)>
+    <InlineData("111112", 4000, 5)>
+    <InlineData("666666", 4800, 6)>
+    <InlineData("111111", 8000, 6)>
+    <InlineData("222233", 400, 4)>
+    Public Sub FourFiveAndSixOfAKindMultiplyThreeOfAKind(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)
+        Check(faces, score, used)
+    End Sub
+
+    <Theory>
+    <InlineData("223344", 1000, 6)>
+    <InlineData("115533", 1000, 6)>
+    <InlineData("222333", 2000, 6)>
+    <InlineData("111444", 2000, 6)>
+    <InlineData("426135", 1500, 6)>
+    Public Sub ThreePairsTwoTriplesAndTheStraightUseAllSixDice(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)
+        Check(faces, score, used)
+    End Sub
+
+    <Fact>
+    Public Sub AValueOfTenOrMoreIsAFlatScore()
+        SetValue(f, "scSixOfAKind", 2000)
+        Check("333333", 2000, 6)
+    End Sub
+End Class
