@@ -329,6 +329,7 @@ Partial Class frmOptions
         Me.btnSIP.Size = New System.Drawing.Size(96, 26)
         Me.btnSIP.Text = "Show KeyBoard"
         Me.Panel6.BackColor = System.Drawing.Color.Black
+        Me.Panel6.ForeColor = System.Drawing.Color.White
         Me.Panel6.Controls.Add(Me.btnSIP)
         Me.Panel6.Controls.Add(Me.btnClose)
         Me.Panel6.Location = New System.Drawing.Point(0, 294)
