@@ -472,8 +472,8 @@ Partial Class Form1
         '
         Me.lbl2trip.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
         Me.lbl2trip.ForeColor = System.Drawing.Color.FromArgb(128, 128, 255)
-        Me.lbl2trip.Location = New System.Drawing.Point(136, 56)
-        Me.lbl2trip.Size = New System.Drawing.Size(24, 14)
+        Me.lbl2trip.Location = New System.Drawing.Point(128, 56)
+        Me.lbl2trip.Size = New System.Drawing.Size(32, 14)
         Me.lbl2trip.Text = "2000"
         Me.lbl2trip.TextAlign = System.Drawing.ContentAlignment.TopRight
         '

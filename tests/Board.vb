@@ -82,6 +82,22 @@ Module Board
     End Function
 End Module
 
+''' <summary>Deletes opt.txt and sav0.txt before and after each test, and closes its dialogs.</summary>
+Public MustInherit Class BoardTest
+    Implements IDisposable
+
+    Protected ReadOnly d As New Dialogs
+
+    Public Sub New()
+        DeleteFiles()
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        d.Dispose()
+        DeleteFiles()
+    End Sub
+End Class
+
 ''' <summary>
 ''' Closes each dialog that the code opens, from a timer on the test's thread, and records what it
 ''' showed. cMsgBox is closed through its OK picture button; a MsgBox gets Answer.

@@ -1,18 +1,12 @@
 ''' <summary>The board's turn jobs, each driven through Form1's own controls and code.</summary>
 Public Class GameTests
-    Implements IDisposable
+    Inherits BoardTest
 
-    ReadOnly d As New Dialogs
-    ReadOnly f As Form1
+    ReadOnly f As Form1 = Start(seed:=3)
 
-    Public Sub New()
-        DeleteFiles()
-        f = Start(seed:=3)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         f.Close()
-        d.Dispose()
+        MyBase.Dispose()
     End Sub
 
     Private Function Dice() As Integer()

@@ -1,17 +1,6 @@
 ''' <summary>MENU > Options on the board, and the rules inside frmOptions.</summary>
 Public Class OptionsTests
-    Implements IDisposable
-
-    ReadOnly d As New Dialogs
-
-    Public Sub New()
-        DeleteFiles()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        d.Dispose()
-        DeleteFiles()
-    End Sub
+    Inherits BoardTest
 
     Private Shared Sub Choose(ByVal frm As Form, ByVal combo As String, ByVal text As String)
         Dim cbx As ComboBox = CType(Ctl(frm, combo), ComboBox)

@@ -1,16 +1,12 @@
 ''' <summary>Form1's scoring rules (DiceScore through CalcDice): the score and the dice used.</summary>
 Public Class RuleTests
-    Implements IDisposable
+    Inherits BoardTest
 
-    ReadOnly f As Form1
+    ReadOnly f As Form1 = Start()
 
-    Public Sub New()
-        DeleteFiles()
-        f = Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         f.Close()
+        MyBase.Dispose()
     End Sub
 
     Private Sub Check(ByVal faces As String, ByVal score As Integer, ByVal used As Integer)

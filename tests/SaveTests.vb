@@ -1,17 +1,6 @@
 ''' <summary>MENU > Exit writes sav0.txt and the next start resumes it; opt.txt is read at start.</summary>
 Public Class SaveTests
-    Implements IDisposable
-
-    ReadOnly d As New Dialogs
-
-    Public Sub New()
-        DeleteFiles()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        d.Dispose()
-        DeleteFiles()
-    End Sub
+    Inherits BoardTest
 
     Private Shared Function Game(ByVal f As Form1) As String
         Dim parts As New List(Of String)
