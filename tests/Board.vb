@@ -118,7 +118,7 @@ Public Class Dialogs
 
     Private Sub tmrClose_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrClose.Tick
         For Each frm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
-            If Not frm.Visible OrElse TypeOf frm Is Form1 OrElse Before.Contains(frm) Then Continue For
+            If Not frm.Visible OrElse Not frm.Modal OrElse Before.Contains(frm) Then Continue For
             tmrClose.Stop()
             If TypeOf frm Is cMsgBox Then
                 Shown.Add(Ctl(frm, "TextBox1").Text)

@@ -60,6 +60,7 @@ Public Class OptionsTests
 
         Choose(frm, "cbx3Pr", "500")
         Choose(frm, "cbx4Kind", "None")
+        CType(Ctl(frm, "TabControl1"), TabControl).SelectedIndex = 2
         CType(Ctl(frm, "btnDefaults"), Button).PerformClick()
         Assert.True(CType(Ctl(frm, "chk3Farkle"), CheckBox).Checked)
         Assert.True(Ctl(frm, "chkNoResetCount").Enabled)
