@@ -75,11 +75,6 @@ Module Board
         SetValue(f, "bolRollD", free)
         SetValue(f, "bolFirstRoll", False)
     End Sub
-
-    Public Function Score(ByVal f As Form1, ByVal ParamArray faces() As Integer) As Integer
-        SetDice(f, faces)
-        Return CInt(CallPrivate(f, "CalcDice", 0))
-    End Function
 End Module
 
 ''' <summary>Deletes opt.txt and sav0.txt before and after each test, and closes its dialogs.</summary>
@@ -109,7 +104,6 @@ Public Class Dialogs
     Public Answer As DialogResult = DialogResult.OK
     Public OnOpen As Action(Of Form)
     Dim WithEvents tmrClose As New Timer
-    ReadOnly Before As New List(Of Form)(Application.OpenForms.Cast(Of Form))
 
     Public Sub New()
         tmrClose.Interval = 50
@@ -118,7 +112,7 @@ Public Class Dialogs
 
     Private Sub tmrClose_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrClose.Tick
         For Each frm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
-            If Not frm.Visible OrElse Not frm.Modal OrElse Before.Contains(frm) Then Continue For
+            If Not frm.Visible OrElse Not frm.Modal Then Continue For
             tmrClose.Stop()
             If TypeOf frm Is cMsgBox Then
                 Shown.Add(Ctl(frm, "TextBox1").Text)
