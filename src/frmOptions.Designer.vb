@@ -276,7 +276,7 @@ Partial Class frmOptions
         Me.Label14.Text = "Five of a Kind:"
         Me.Label14.TextAlign = System.Drawing.ContentAlignment.TopRight
         Me.btnDefaults.Location = New System.Drawing.Point(64, 192)
-        Me.btnDefaults.Size = New System.Drawing.Size(88, 20)
+        Me.btnDefaults.Size = New System.Drawing.Size(88, 22)
         Me.btnDefaults.Text = "Set Defaults"
         Me.cbx6Kind.Items.Add("1000")
         Me.cbx6Kind.Items.Add("2000")
