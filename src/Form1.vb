@@ -100,6 +100,7 @@ Public Class Form1
             g.FillRectangle(Pencolor, 5, x + 24 * i, xPanelLocation, 24)
             g.DrawLine(newBlack, 5, x + 24 * i, xPanelLocation + 4, x + 24 * i)   'Add lines between players
             g.DrawString(PlayerName(i), smlText, TextColor, y, x + 5 + 24 * i)  ' Draw name
+            Pencolor.Dispose()
         Next
         ' After the loop i is intPlayers + 1, so this draws the line below the last row.
         g.DrawLine(newBlack, 5, x + 24 * i, xPanelLocation + 4, x + 24 * i)   'Add lines between players
@@ -120,6 +121,7 @@ Public Class Form1
         ' pnlRollVals is shown only after its box is drawn.
         DrawTurnBox(10, 152, 3, 168, 80, 3, TurnBoxBackColor, Color.Black)
         g.Dispose()
+        BackColor.Dispose() : TextColor.Dispose() : TextColorTitle.Dispose() : TextColorYellow.Dispose() : smlText.Dispose() : Text.Dispose() : smlTextTitle.Dispose() : newRed.Dispose() : newBlack.Dispose()
     End Sub
 
     Private Sub DrawScores()
@@ -144,8 +146,10 @@ Public Class Form1
             If bol3FarklePenalty Then
                 g.DrawString(intPlayerFarkles(i), smlText, TextColor, 165, x + 5 + 24 * i)
             End If
+            pencolor.Dispose()
         Next
         g.Dispose()
+        smlText.Dispose() : TextColor.Dispose() : newRed.Dispose() : newBlack.Dispose()
     End Sub
 
     Private Sub DrawTurnBox(ByVal x As Integer, ByVal y As Integer, ByVal r As Integer, ByVal w As Integer, ByVal h As Integer, ByVal LineSize As Integer, ByVal BackColor As Color, ByVal LineColor As Color)
@@ -232,6 +236,7 @@ Public Class Form1
         g.FillEllipse(BackColor, x_Right - (2 * r) - 1, y, 2 * r, 2 * r)  'Top Right
         g.FillEllipse(BackColor, x, y_Bottom - (2 * r) - 1, 2 * r, 2 * r)  'Bottom Left
         g.FillEllipse(BackColor, x_Right - (2 * r) - 1, y_Bottom - (2 * r) - 1, 2 * r, 2 * r)   'Bottom Right
+        g.Dispose() : newLine.Dispose() : newBlack.Dispose() : BackColor.Dispose()
     End Sub
 
     ''' <summary>
@@ -295,6 +300,7 @@ Public Class Form1
         'Draw background circle - COLOR, LOCATION X,LOCATION Y, 2 xR  2 xR 
         g.FillEllipse(newBackBrush, xc, yc, (2 * r), (2 * r))
         g.Dispose()
+        newBrush.Dispose() : newBackBrush.Dispose() : newLine.Dispose()
     End Sub
 
     ''' <summary>
@@ -330,6 +336,7 @@ Public Class Form1
         DrawFillet("br", x_Right, y_Bottom, r, BKcolor, Filletcolor)   'Draw bottom right
         DrawFillet("tr", x_Right, y, r, BKcolor, Filletcolor)   'Draw top right
         DrawFillet("tl", x, y, r, BKcolor, Filletcolor)   'Draw top left
+        g.Dispose() : newLine.Dispose() : BackColor.Dispose()
     End Sub
 
     ''' <summary>
@@ -451,8 +458,9 @@ Public Class Form1
             MessageBox.Show(ex.Message)
         Finally
             ' GetManifestResourceStream gives Nothing for an unknown name, so the close is
-            ' guarded.
-            If Not (s Is Nothing) Then
+            ' guarded. The bitmap reads from the stream while it lives, so it is closed only on
+            ' failure.
+            If Not (s Is Nothing) And img Is Nothing Then
                 s.Close()
             End If
         End Try
@@ -475,7 +483,8 @@ Public Class Form1
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            If Not (s Is Nothing) Then
+            ' The bitmap reads from the stream while it lives, so it is closed only on failure.
+            If Not (s Is Nothing) And img Is Nothing Then
                 s.Close()
             End If
         End Try
@@ -891,9 +900,10 @@ Public Class Form1
         Dim i As Integer
         Dim Line As String
         Dim Ret() As String
+        Dim strmR As StreamReader = Nothing
         If File.Exists(SaveFile) Then
             Try
-                Dim strmR As New StreamReader(SaveFile)
+                strmR = New StreamReader(SaveFile)
 
                 Line = strmR.ReadLine
                 Ret = Split(Line, ",")
@@ -917,8 +927,8 @@ Public Class Form1
 
                 Line = strmR.ReadLine
                 Ret = Split(Line, ",")
-                ' bolFirstRoll ends True only if no die is held. After the first held die it stays
-                ' False.
+                ' bolFirstRoll ends True only if no die is held or rolled. After the first held or
+                ' rolled die it stays False.
                 bolFirstRoll = True
                 For i = 1 To 6
                     bolRollD(i) = CBool(Ret(i - 1))
@@ -934,6 +944,7 @@ Public Class Form1
                 Ret = Split(Line, ",")
                 For i = 1 To 6
                     intRollVals(i) = CInt(Ret(i - 1))
+                    If intRollVals(i) > 0 Then bolFirstRoll = False
                 Next
 
                 Line = strmR.ReadLine
@@ -959,6 +970,7 @@ Public Class Form1
 
                 Return True
             Catch e As Exception
+                If strmR IsNot Nothing Then strmR.Close()
                 Return False
             End Try
         Else
@@ -1150,14 +1162,14 @@ Public Class Form1
             Exit Function
 
         ElseIf DieCount = 14 Then
-            ' Starts at 2 because three ones score through the DieCount 15 branch. Only exactly
-            ' three matching dice score here, so four or more 2s score only through the 4, 5 or 6
-            ' of a kind checks.
+            ' Starts at 2 because three ones score through the DieCount 15 branch. Exactly three
+            ' matching dice score here, and so do four or five when the 4 or 5 of a kind option is
+            ' None; then only three of them are used and held.
             For x12 = 2 To 6
-                If Me.DiceScore(x12, 0) = 3 * x12 Then      'Three of a kind x12 is roll value.
+                If Me.DiceScore(x12, 0) = 3 * x12 Or (Me.DiceScore(x12, 0) = 4 * x12 And sc4ofaKind = 0) Or (Me.DiceScore(x12, 0) = 5 * x12 And sc5ofaKind = 0) Then      'Three of a kind x12 is roll value.
                     intScore = 100 * x12
                     DiceUsed = DiceUsed + 3
-                    AIHoldDice(x12)
+                    AIHoldDice(x12, 3)
                 End If
 
             Next
@@ -1174,15 +1186,13 @@ Public Class Form1
                     intScore = scThreeOnes
                     DiceUsed = DiceUsed + 3
                 ElseIf x13 > 3 Then
-                    ' The ones already scored by each enabled 4, 5 or 6 of a kind setting are
-                    ' taken away. A nonzero setting counts as True. With the default settings
-                    ' xRollOnes is 6, so four to six ones add nothing here.
-                    xRollOnes = 3
-                    If sc4ofaKind Then xRollOnes = xRollOnes + 1
-                    If sc5ofaKind Then xRollOnes = xRollOnes + 1
-                    If scSixOfAKind Then xRollOnes = xRollOnes + 1
+                    ' Four to six ones have scored through their 4, 5 or 6 of a kind check, so
+                    ' they add nothing here. When the 4 or 5 of a kind option is None, they score
+                    ' as three ones and 100 for each further one.
+                    xRollOnes = x13
+                    If (x13 = 4 And sc4ofaKind = 0) Or (x13 = 5 And sc5ofaKind = 0) Then xRollOnes = 3 : intScore = scThreeOnes : DiceUsed = DiceUsed + 3
                     If x13 - xRollOnes > 0 Then
-                        intScore = ((x13 - (xRollOnes)) * 100)
+                        intScore = intScore + ((x13 - (xRollOnes)) * 100)
                         DiceUsed = DiceUsed + (x13 - xRollOnes)
                     End If
                 End If
@@ -1204,12 +1214,11 @@ Public Class Form1
                     intScore = (x13 / 5) * 50
                     DiceUsed = DiceUsed + (x13 / 5)
                 ElseIf x13 > 15 Then
-                    ' This works the same way as xRollOnes, in steps of 5. With default settings,
-                    ' five fives give 25 - 30 < 0, so only the five-of-a-kind score counts.
-                    xRoll15 = 15
-                    If sc4ofaKind Then xRoll15 = xRoll15 + 5
-                    If sc5ofaKind Then xRoll15 = xRoll15 + 5
-                    If scSixOfAKind Then xRoll15 = xRoll15 + 5
+                    ' This works the same way as xRollOnes, in steps of 5. When the 4 or 5 of a
+                    ' kind option is None, the three-of-a-kind check has scored three of the fives
+                    ' as 500 and each further five scores 50.
+                    xRoll15 = x13
+                    If (x13 = 20 And sc4ofaKind = 0) Or (x13 = 25 And sc5ofaKind = 0) Then xRoll15 = 15
                     If x13 - xRoll15 > 0 Then
                         intScore = ((x13 - xRoll15) / 5) * 50
                         DiceUsed = DiceUsed + (x13 - xRoll15) / 5
@@ -1400,8 +1409,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Firstroll is True only when a saved turn is restored with no die held. A player who has
-    ''' entered may always pass. Otherwise the pass value must reach scStartGame.
+    ''' Firstroll is True only when a saved turn is restored with no die held or rolled. A player
+    ''' who has entered may always pass. Otherwise the pass value must reach scStartGame.
     ''' </summary>
     Private Sub EnablePassButton(ByVal ScoreValue As Integer, Optional ByVal Firstroll As Boolean = False)
         Dim passSetting As Boolean
@@ -1899,10 +1908,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Marks dice of face DieVal as held for a computer player only. A human player's holds come
-    ''' from clicking the dice.
+    ''' Marks up to intHoldCount dice of face DieVal as held for a computer player only. A human
+    ''' player's holds come from clicking the dice.
     ''' </summary>
-    Private Sub AIHoldDice(ByVal DieVal As Integer)
+    Private Sub AIHoldDice(ByVal DieVal As Integer, Optional ByVal intHoldCount As Integer = 6)
         Dim i As Integer
         ' Slots left unset are Nothing and CBool gives False, so only the dice changed here are
         ' redrawn.
@@ -1918,7 +1927,8 @@ Public Class Form1
             'Set Die Value
         Else
             For i = 1 To 6
-                If intRollVals(i) = DieVal Then
+                If intRollVals(i) = DieVal And intHoldCount > 0 Then
+                    intHoldCount = intHoldCount - 1
                     bolRollD(i) = False
                     intDiceHold(i) = True
                 End If
@@ -1998,7 +2008,7 @@ Public Class Form1
         decCurrentRisk = intNbrDiceRoll * RiskPerDie
 
         'Determine highest score (if applicable)
-        For IsHighest = 1 To intPlayerTurn
+        For IsHighest = 1 To intPlayers
             If intPlayerScores(IsHighest) > intHighestScore Then
                 intHighestScore = intPlayerScores(IsHighest)
             End If

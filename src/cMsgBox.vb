@@ -115,8 +115,9 @@ Partial Public Class cMsgBox
             ' On any failure the error text is shown and Nothing is returned.
             MessageBox.Show(ex.Message)
         Finally
-            ' The stream is closed whether or not the bitmap was created.
-            If Not str Is Nothing Then
+            ' The bitmap reads from the stream while it lives, so the stream is closed only
+            ' when no bitmap was created.
+            If Not str Is Nothing And img Is Nothing Then
                 str.Close()
             End If
         End Try

@@ -45,9 +45,9 @@ Partial Public Class frmAbout
         Dim myBrush As New SolidBrush(Color.Purple)
         Dim myBrush2 As New SolidBrush(Color.Blue)
         ' Four rectangles, each inset one pixel more, form a 4-pixel frame; at i = 3 the
-        ' rectangle starts at (3, 3) and is 6 pixels smaller.
+        ' rectangle runs from (3, 3) to 3 pixels inside the right and bottom edges.
         For i As Integer = 0 To 3
-            g.DrawRectangle(p, i, i, Me.Width - (2 * i), Me.Height - (2 * i))
+            g.DrawRectangle(p, i, i, Me.Width - (2 * i) - 1, Me.Height - (2 * i) - 1)
         Next
         ' Starts at x 40, where the 32-pixel picture box placed at x 8 ends.
         g.DrawString("arkle!", font4, myBrush, 40, 16)
@@ -56,6 +56,7 @@ Partial Public Class frmAbout
         g.DrawString("Version: 2.0 - 01/26/2006", font3, myBrush2, 16, 96)
         g.DrawString("FREEWARE", font, myBrush2, 77, 120)
         g.DrawString("A Sample Games Product", font2, myBrush2, 77, 132)
+        g.Dispose() : p.Dispose() : font.Dispose() : font2.Dispose() : font3.Dispose() : font4.Dispose() : myBrush.Dispose() : myBrush2.Dispose()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -79,7 +79,6 @@ Public Class frmOptions
 		If bolSIPOn = False Then
 			SipShowIM(SIPF_ON)
 			strOpenClose = "Hide" & strOpenClose
-			btnSIP.Visible = False
 		Else
 			SipShowIM(SIPF_OFF)
 			strOpenClose = "Show" & strOpenClose

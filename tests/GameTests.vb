@@ -153,6 +153,20 @@ Public Class GameTests
     End Sub
 
     <Fact>
+    Public Sub InTheLastRoundTheComputerRollsOnWhileALaterPlayerLeads()
+        SetValue(f, "intPlayers", 3)
+        SetValue(f, "intPlayerTurn", 2)
+        SetValue(f, "bolCompPlayer", New Boolean() {False, False, True, False, False})
+        SetValue(f, "intPlayerScores", New Integer() {0, 0, 9000, 11000, 0})
+        SetValue(f, "bolPlayerEntry", New Boolean() {False, True, True, True, False})
+        SetValue(f, "bolLastTurn", True)
+        SetValue(f, "intTurnTotal", 1500)
+        SetValue(f, "intRollVals", New Integer() {0, 1, 5, 2, 0, 0, 0})
+        SetValue(f, "bolRollD", New Boolean() {False, True, True, True, False, False, False})
+        Assert.Equal("ROLL", CallPrivate(f, "AILogic"))
+    End Sub
+
+    <Fact>
     Public Sub ReachingTheTargetStartsTheLastRoundAndNamesTheWinner()
         SetValue(f, "intPlayerScores", New Integer() {0, 9900, 0, 0, 0})
         SetValue(f, "bolPlayerEntry", New Boolean() {False, True, True, False, False})

@@ -77,7 +77,9 @@ Public Class OptionsTests
         Dim btn As Button = CType(Ctl(frm, "btnSIP"), Button)
         btn.PerformClick()
         Assert.Equal("Hide Keyboard", btn.Text)
-        Assert.False(btn.Visible)
+        Assert.True(btn.Visible)
+        btn.PerformClick()
+        Assert.Equal("Show Keyboard", btn.Text)
         frm.Close()
     End Sub
 End Class

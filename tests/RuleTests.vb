@@ -59,6 +59,20 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub WithFourAndFiveOfAKindNoneTheyScoreAsThreeOfAKindAndSingles()
+        SetValue(f, "sc4ofaKind", 0)
+        SetValue(f, "sc5ofaKind", 0)
+        Check("111123", 1100, 4)
+        Check("111112", 1200, 5)
+        Check("555532", 550, 4)
+        Check("555552", 600, 5)
+        Check("444446", 400, 3)
+        SetValue(f, "bolCompPlayer", New Boolean() {False, True, False, False, False})
+        Check("222213", 300, 4)
+        Assert.Equal(4, CType(GetValue(f, "bolRollD"), Boolean()).Skip(1).Count(Function(b) Not b))
+    End Sub
+
+    <Fact>
     Public Sub AValueOfTenOrMoreIsAFlatScore()
         SetValue(f, "scSixOfAKind", 2000)
         Check("333333", 2000, 6)
