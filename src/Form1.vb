@@ -38,15 +38,12 @@ Public Class Form1
     Dim intTurnTotal As Integer
 
     Dim colorP(4) As Color
-    Dim bolDEBUG As Boolean = False
     Dim passbtn As New PictureButton
-    Dim rollbtn As New PictureButton
     Dim GameBackColor As Color = Color.FromArgb(15, 67, 157)
     Dim DiceBackColor As Color = Color.Green
     Dim TurnBoxBackColor As Color = Color.FromArgb(204, 204, 255)
     Dim CurrPlayerColor As Color
     Dim xPanelLocation As Integer = 177
-    Dim xmpr As Integer
     Dim decAIDelay As Decimal
 
     Public Sub New()
@@ -73,12 +70,9 @@ Public Class Form1
         Dim BackColor As Brush = New SolidBrush(GameBackColor)
         Dim TextColor As Brush = New SolidBrush(Color.Black)
         Dim TextColorTitle As Brush = New SolidBrush(Color.FromArgb(192, 255, 255))
-        Dim TextColorYellow As Brush = New SolidBrush(Color.Yellow)
         Dim smlText As New System.Drawing.Font("Arial", 9, FontStyle.Regular)
-        Dim Text As New System.Drawing.Font("Arial", 16, FontStyle.Italic)
         Dim smlTextTitle As New System.Drawing.Font("Arial", 6.75, FontStyle.Regular)
         Dim i As Integer
-        Dim newRed As New Pen(Color.Red)
         Dim newBlack As New Pen(Color.Black)
         Dim x As Integer
 
@@ -121,39 +115,28 @@ Public Class Form1
         ' pnlRollVals is shown only after its box is drawn.
         DrawTurnBox(10, 152, 3, 168, 80, 3, TurnBoxBackColor, Color.Black)
         g.Dispose()
-        BackColor.Dispose() : TextColor.Dispose() : TextColorTitle.Dispose() : TextColorYellow.Dispose() : smlText.Dispose() : Text.Dispose() : smlTextTitle.Dispose() : newRed.Dispose() : newBlack.Dispose()
+        BackColor.Dispose() : TextColor.Dispose() : TextColorTitle.Dispose() : smlText.Dispose() : smlTextTitle.Dispose() : newBlack.Dispose()
     End Sub
 
     Private Sub DrawScores()
         Dim smlText As New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         Dim TextColor As Brush = New SolidBrush(Color.Black)
         Dim i As Integer
-        Dim lenScore As Integer
-        Dim Score As String
         Dim x As Integer = 24
-        Dim newRed As New Pen(Color.Red)
-        Dim newBlack As New Pen(Color.Black)
         Dim g As Graphics = Me.CreateGraphics
 
         For i = 1 To intPlayers
-            Score = intPlayerScores(i)      'convert to string
-            lenScore = 144 - Len(Score)
-            Dim pencolor As Brush
-            pencolor = New SolidBrush(colorP(i))
-
             ' Placed at the same row offset as the names in FormDesign.
             g.DrawString(intPlayerScores(i), smlText, TextColor, 100, x + 5 + 24 * i)
             If bol3FarklePenalty Then
                 g.DrawString(intPlayerFarkles(i), smlText, TextColor, 165, x + 5 + 24 * i)
             End If
-            pencolor.Dispose()
         Next
         g.Dispose()
-        smlText.Dispose() : TextColor.Dispose() : newRed.Dispose() : newBlack.Dispose()
+        smlText.Dispose() : TextColor.Dispose()
     End Sub
 
     Private Sub DrawTurnBox(ByVal x As Integer, ByVal y As Integer, ByVal r As Integer, ByVal w As Integer, ByVal h As Integer, ByVal LineSize As Integer, ByVal BackColor As Color, ByVal LineColor As Color)
-        Dim i As Integer
         DrawDicePanelOutline(x, y, r, w, h, LineSize, LineColor, GameBackColor)
         DrawDicePanel(x, y, r, w, h, BackColor, GameBackColor)
         pnlRollVals.BackColor = BackColor
@@ -207,8 +190,6 @@ Public Class Form1
         x_Right = x + w
         y_Bottom = y + h
 
-        Dim newLine As New Pen(Filletcolor)
-        Dim newBlack As New Pen(Color.Black)
         Dim BackColor As New SolidBrush(BKcolor)
 
         'Draw background paint rec (x,y,w,h)
@@ -236,7 +217,7 @@ Public Class Form1
         g.FillEllipse(BackColor, x_Right - (2 * r) - 1, y, 2 * r, 2 * r)  'Top Right
         g.FillEllipse(BackColor, x, y_Bottom - (2 * r) - 1, 2 * r, 2 * r)  'Bottom Left
         g.FillEllipse(BackColor, x_Right - (2 * r) - 1, y_Bottom - (2 * r) - 1, 2 * r, 2 * r)   'Bottom Right
-        g.Dispose() : newLine.Dispose() : newBlack.Dispose() : BackColor.Dispose()
+        g.Dispose() : BackColor.Dispose()
     End Sub
 
     ''' <summary>
@@ -245,7 +226,6 @@ Public Class Form1
     ''' corner name draws nothing.
     ''' </summary>
     Private Sub DrawFillet(ByVal Corner As String, ByVal cx As Integer, ByVal cy As Integer, ByVal r As Integer, ByVal BKcolor As Color, ByVal Filletcolor As Color)
-        Dim i As Integer
         Dim x As Integer
         Dim xc As Integer
         Dim y As Integer
@@ -291,7 +271,6 @@ Public Class Form1
         g = Me.CreateGraphics
         Dim newBrush As Brush = New SolidBrush(Filletcolor)  'draw outline
         Dim newBackBrush As Brush = New SolidBrush(BKcolor)  'semi circle in the background with
-        Dim newLine As New Pen(Filletcolor)      'outline
 
 
         'Draw foreground rectangle.  Offset around to match the specified circle. 
@@ -300,7 +279,7 @@ Public Class Form1
         'Draw background circle - COLOR, LOCATION X,LOCATION Y, 2 xR  2 xR 
         g.FillEllipse(newBackBrush, xc, yc, (2 * r), (2 * r))
         g.Dispose()
-        newBrush.Dispose() : newBackBrush.Dispose() : newLine.Dispose()
+        newBrush.Dispose() : newBackBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -325,7 +304,6 @@ Public Class Form1
         x_Right = x + w
         y_Bottom = y + h
 
-        Dim newLine As New Pen(Filletcolor)
         Dim BackColor As New SolidBrush(BKcolor)
 
         'Draw background paint rec (x,y,w,h)
@@ -336,7 +314,7 @@ Public Class Form1
         DrawFillet("br", x_Right, y_Bottom, r, BKcolor, Filletcolor)   'Draw bottom right
         DrawFillet("tr", x_Right, y, r, BKcolor, Filletcolor)   'Draw top right
         DrawFillet("tl", x, y, r, BKcolor, Filletcolor)   'Draw top left
-        g.Dispose() : newLine.Dispose() : BackColor.Dispose()
+        g.Dispose() : BackColor.Dispose()
     End Sub
 
     ''' <summary>
@@ -596,13 +574,6 @@ Public Class Form1
     End Sub
 
     Private Sub SetPlayerPanels()
-        Dim i As Integer
-
-        If intPlayers = 3 Then
-
-        ElseIf intPlayers = 4 Then
-
-        End If
         ' This sets sc3Farkles whatever the options file held, so a farkle adds nothing to the
         ' score when the penalty is off.
         If bol3FarklePenalty = False Then
@@ -826,8 +797,6 @@ Public Class Form1
                 Dim Line As String
                 Dim ret() As String
                 Dim i1 As Integer
-                Dim ex1 As Exception
-                Dim ex2 As Exception
 
                 If File.Exists(OptFile) Then
                     sr = New StreamReader(OptFile)
@@ -868,13 +837,13 @@ Public Class Form1
                         ret = Split(Line, ",")
                         Try
                             bolResetFarkleCount = CBool(ret(0))
-                        Catch ex1
+                        Catch
                             bolResetFarkleCount = True
                         End Try
 
                         Try
                             decAIDelay = CDec(ret(1))
-                        Catch ex2
+                        Catch
                             decAIDelay = 1
                         End Try
 
@@ -985,7 +954,7 @@ Public Class Form1
     Private Sub ExitProgram()
         'On exit, write to sav0.txt file the game values
         Dim i As Integer
-        Dim strR, strD, strDV, dVal As String
+        Dim strR, strD, strDV As String
         ' If file exists, delete it, then create new file.
         If File.Exists(SaveFile) Then File.Delete(SaveFile)
         'Fill variables from 1-4 array values
@@ -1030,7 +999,7 @@ Public Class Form1
     ''' to, so callers can check it against the number of held dice.
     ''' </summary>
     Private Function DiceScore(ByVal DieCount As Integer, ByRef DiceUsed As Integer) As Integer
-        Dim i, x1, x2, x3, XPair, x4, x5, x6, XTrip, x7, x8, x9, x10, x11, x12 As Integer
+        Dim i, x1, x2, x3, XPair, XTrip, x7, x8, x9, x10, x11, x12 As Integer
         Dim intScore As Integer = 0
 
         'Loops through the 6 dice and calculates scores. Uses variable DieCount to see which
