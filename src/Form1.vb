@@ -74,30 +74,30 @@ Public Class Form1
         Dim smlTextTitle As New System.Drawing.Font("Arial", 6.75, FontStyle.Regular)
         Dim i As Integer
         Dim newBlack As New Pen(Color.Black)
-        Dim x As Integer
+        Dim yTop As Integer
 
-        x = 24
-        Dim y As Integer = 30    'Offset from left for player name
+        yTop = 24
+        Dim xName As Integer = 30    'Offset from left for player name
 
         'Draw background to form except for menu and buttons
         g.FillRectangle(BackColor, 0, 0, Me.Width, Me.Height)
         pbxTitle.Image = LoadResourceImage("Title.bmp")
-        g.DrawString("Scores", smlTextTitle, TextColorTitle, 100, x + 12)
+        g.DrawString("Scores", smlTextTitle, TextColorTitle, 100, yTop + 12)
         If bol3FarklePenalty Then
-            g.DrawString("Farkles", smlTextTitle, TextColorTitle, 155, x + 12)
+            g.DrawString("Farkles", smlTextTitle, TextColorTitle, 155, yTop + 12)
         End If
         ' Each row is 24 px high. Player i's row starts at 24 + 24 * i, so player 2 starts at 72.
         For i = 1 To intPlayers
-            Dim Pencolor As Brush
-            Pencolor = New SolidBrush(colorP(i))
+            Dim PlayerBrush As Brush
+            PlayerBrush = New SolidBrush(colorP(i))
             'Paint background for Player name and scores
-            g.FillRectangle(Pencolor, 5, x + 24 * i, xPanelLocation, 24)
-            g.DrawLine(newBlack, 5, x + 24 * i, xPanelLocation + 4, x + 24 * i)   'Add lines between players
-            g.DrawString(PlayerName(i), smlText, TextColor, y, x + 5 + 24 * i)  ' Draw name
-            Pencolor.Dispose()
+            g.FillRectangle(PlayerBrush, 5, yTop + 24 * i, xPanelLocation, 24)
+            g.DrawLine(newBlack, 5, yTop + 24 * i, xPanelLocation + 4, yTop + 24 * i)   'Add lines between players
+            g.DrawString(PlayerName(i), smlText, TextColor, xName, yTop + 5 + 24 * i)  ' Draw name
+            PlayerBrush.Dispose()
         Next
         ' After the loop i is intPlayers + 1, so this draws the line below the last row.
-        g.DrawLine(newBlack, 5, x + 24 * i, xPanelLocation + 4, x + 24 * i)   'Add lines between players
+        g.DrawLine(newBlack, 5, yTop + 24 * i, xPanelLocation + 4, yTop + 24 * i)   'Add lines between players
 
         Dim xDP As Integer = 242    ' Location of Dice panel, PLAYER, X, & Y value
         Dim yDP As Integer = 48     ' Location of Dice panel, PLAYER, X, & Y value
@@ -122,14 +122,14 @@ Public Class Form1
         Dim smlText As New System.Drawing.Font("Arial", 9, FontStyle.Regular)
         Dim TextColor As Brush = New SolidBrush(Color.Black)
         Dim i As Integer
-        Dim x As Integer = 24
+        Dim yTop As Integer = 24
         Dim g As Graphics = Me.CreateGraphics
 
         For i = 1 To intPlayers
             ' Placed at the same row offset as the names in FormDesign.
-            g.DrawString(intPlayerScores(i), smlText, TextColor, 100, x + 5 + 24 * i)
+            g.DrawString(intPlayerScores(i), smlText, TextColor, 100, yTop + 5 + 24 * i)
             If bol3FarklePenalty Then
-                g.DrawString(intPlayerFarkles(i), smlText, TextColor, 165, x + 5 + 24 * i)
+                g.DrawString(intPlayerFarkles(i), smlText, TextColor, 165, yTop + 5 + 24 * i)
             End If
         Next
         g.Dispose()
@@ -527,7 +527,7 @@ Public Class Form1
         End If
         Randomize()
         SetPlayerColors()
-        SetPlayerPanels()
+        SetFarklePenalty()
         ShowTurn()
         ' Adding 10 picks the roll-state image. A die held as 0 shows image 10.
         pbxD1.Image = GetPicture(intRollVals(1) + 10)
@@ -569,11 +569,11 @@ Public Class Form1
 
     Private Sub FormInit()
         Randomize()
-        SetPlayerPanels()
+        SetFarklePenalty()
         ResetDice()
     End Sub
 
-    Private Sub SetPlayerPanels()
+    Private Sub SetFarklePenalty()
         ' This sets sc3Farkles whatever the options file held, so a farkle adds nothing to the
         ' score when the penalty is off.
         If bol3FarklePenalty = False Then
@@ -999,7 +999,7 @@ Public Class Form1
     ''' to, so callers can check it against the number of held dice.
     ''' </summary>
     Private Function DiceScore(ByVal DieCount As Integer, ByRef DiceUsed As Integer) As Integer
-        Dim i, x1, x2, x3, XPair, XTrip, x7, x8, x9, x10, x11, x12 As Integer
+        Dim i, x1, x2, x3, xSingles, XTrip, x7, x8, x9, x10, x11, x12 As Integer
         Dim intScore As Integer = 0
 
         'Loops through the 6 dice and calculates scores. Uses variable DieCount to see which
@@ -1059,8 +1059,8 @@ Public Class Form1
             ' through 6 each appear once.
             For x8 = 1 To 6
                 If Me.DiceScore(x8, 0) = x8 Then
-                    XPair = XPair + 1
-                    If XPair = 6 Then
+                    xSingles = xSingles + 1
+                    If xSingles = 6 Then
                         intScore = scStraight
                         bolAllDiceUsed = True
                         DiceUsed = 6    'Setting dice number used to 6 (can't stop rolling)
@@ -1547,7 +1547,7 @@ Public Class Form1
         lblEntryNote.Text = scStartGame & " points needed to enter game."
         SetSettings("Write")
         ' Run after the write so that sc3Farkles matches the penalty setting.
-        SetPlayerPanels()
+        SetFarklePenalty()
 
         frmO.Dispose()
 
@@ -1780,9 +1780,9 @@ Public Class Form1
     End Function
 
 
-    Private Function strAIDelay(ByVal multiplier As Decimal) As String
+    Private Function strAIDelay(ByVal delay As Decimal) As String
         'Convert delay value to display string
-        Select Case multiplier
+        Select Case delay
             Case 1D
                 strAIDelay = "1.0"
             Case 1.5D
@@ -1790,7 +1790,7 @@ Public Class Form1
             Case 2D
                 strAIDelay = "2.0"
             Case Else
-                strAIDelay = multiplier
+                strAIDelay = delay
         End Select
     End Function
 
@@ -1965,32 +1965,32 @@ Public Class Form1
         Dim intHighestScore As Integer
         Dim decCurrentRisk As Decimal
         Const RiskPerDie As Decimal = 0.333333333333333D
-        Dim decRollTotal As Integer
-        Dim IsHighest As Integer
+        Dim intRollTotal As Integer
+        Dim i As Integer
         Dim RandomNbr As Integer
 
         ' Dice not held, counting dice held in earlier rolls of this turn.
         intNbrDiceRoll = 6 - CountDiceHold()
         intHighestScore = intPlayerScores(1)
         ' Scoring the current dice here also holds the computer's scoring dice through AIHoldDice.
-        decRollTotal = intTurnTotal + CalcDice(0)
+        intRollTotal = intTurnTotal + CalcDice(0)
         decCurrentRisk = intNbrDiceRoll * RiskPerDie
 
         'Determine highest score (if applicable)
-        For IsHighest = 1 To intPlayers
-            If intPlayerScores(IsHighest) > intHighestScore Then
-                intHighestScore = intPlayerScores(IsHighest)
+        For i = 1 To intPlayers
+            If intPlayerScores(i) > intHighestScore Then
+                intHighestScore = intPlayerScores(i)
             End If
         Next
         'Case 1 Force Roll.  All dice free or all dice held
         If intNbrDiceRoll = 6 Or intNbrDiceRoll = 0 Then
             Return "ROLL"
 
-        ElseIf intNbrDiceRoll > 3 Or (bolPlayerEntry(intPlayerTurn) = False And decRollTotal < scStartGame) Then
+        ElseIf intNbrDiceRoll > 3 Or (bolPlayerEntry(intPlayerTurn) = False And intRollTotal < scStartGame) Then
             Return "ROLL"
 
             'Case 2 End Game, check against highest player score or the end game score
-        ElseIf decRollTotal + intPlayerScores(intPlayerTurn) > Math.Max(intHighestScore, scGameOver) And bolPlayerEntry(intPlayerTurn) Then
+        ElseIf intRollTotal + intPlayerScores(intPlayerTurn) > Math.Max(intHighestScore, scGameOver) And bolPlayerEntry(intPlayerTurn) Then
             Return "PASS"
 
             'Case 3 Last Turn and behind the leading score: keep rolling
@@ -1999,11 +1999,11 @@ Public Class Form1
 
             'Case 5 Starting game - Has the minimum score or above been acheived for player to enter
             ' the game.
-        ElseIf decRollTotal >= scStartGame And bolPlayerEntry(intPlayerTurn) = False Then
+        ElseIf intRollTotal >= scStartGame And bolPlayerEntry(intPlayerTurn) = False Then
             Return "PASS"
 
             'Case 6 If current turn total is over 1000, pass.
-        ElseIf decRollTotal > 1000 Then
+        ElseIf intRollTotal > 1000 Then
             Return "PASS"
             ' If farkle count is not reset, pass to stop risk from adding up
         ElseIf bolResetFarkleCount = False And intNbrDiceRoll <= 2 Then

@@ -89,11 +89,11 @@ Public Class frmOptions
 		bolSIPOn = Not (bolSIPOn)
 	End Sub
 
-	Private Sub chk3Farkle_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk3Farkle.CheckedChanged
+	Private Sub chk3Farkle_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk3Farkle.CheckedChanged
 		chkNoResetCount.Enabled = chk3Farkle.Checked
 	End Sub
 
-	Private Sub chkCompX_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkComp2.CheckedChanged, chkComp3.CheckedChanged, chkComp4.CheckedChanged
+	Private Sub chkCompX_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkComp2.CheckedChanged, chkComp3.CheckedChanged, chkComp4.CheckedChanged
 		' Player 1 has no computer box. A checked box in a hidden panel still counts, so the delay
 		' stays enabled.
 		If chkComp2.Checked Or chkComp3.Checked Or chkComp4.Checked Then
