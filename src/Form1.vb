@@ -1882,16 +1882,15 @@ Public Class Form1
     ''' </summary>
     Private Sub AIHoldDice(ByVal DieVal As Integer, Optional ByVal intHoldCount As Integer = 6)
         Dim i As Integer
-        ' Slots left unset are Nothing and CBool gives False, so only the dice changed here are
-        ' redrawn.
-        Dim intDiceHold(6) As Object
+        ' Slots left unset stay False, so only the dice changed here are redrawn.
+        Dim bolDiceHold(6) As Boolean
         If bolCompPlayer(intPlayerTurn) = False Then Return
         'DieVal = Dice value to hold
         'DieVal = 0 Value for Three Pair, Two Triples, Straight & Six of a kind for all dice
         If DieVal = 0 Then
             For i = 1 To 6
                 bolRollD(i) = False
-                intDiceHold(i) = True
+                bolDiceHold(i) = True
             Next
             'Set Die Value
         Else
@@ -1899,18 +1898,18 @@ Public Class Form1
                 If intRollVals(i) = DieVal And intHoldCount > 0 Then
                     intHoldCount = intHoldCount - 1
                     bolRollD(i) = False
-                    intDiceHold(i) = True
+                    bolDiceHold(i) = True
                 End If
             Next
 
         End If
 
-        If CBool(intDiceHold(1)) = True Then pbxD1.Image = DiceImage(bolRollD(1), intRollVals(1))
-        If CBool(intDiceHold(2)) = True Then pbxD2.Image = DiceImage(bolRollD(2), intRollVals(2))
-        If CBool(intDiceHold(3)) = True Then pbxD3.Image = DiceImage(bolRollD(3), intRollVals(3))
-        If CBool(intDiceHold(4)) = True Then pbxD4.Image = DiceImage(bolRollD(4), intRollVals(4))
-        If CBool(intDiceHold(5)) = True Then pbxD5.Image = DiceImage(bolRollD(5), intRollVals(5))
-        If CBool(intDiceHold(6)) = True Then pbxD6.Image = DiceImage(bolRollD(6), intRollVals(6))
+        If bolDiceHold(1) = True Then pbxD1.Image = DiceImage(bolRollD(1), intRollVals(1))
+        If bolDiceHold(2) = True Then pbxD2.Image = DiceImage(bolRollD(2), intRollVals(2))
+        If bolDiceHold(3) = True Then pbxD3.Image = DiceImage(bolRollD(3), intRollVals(3))
+        If bolDiceHold(4) = True Then pbxD4.Image = DiceImage(bolRollD(4), intRollVals(4))
+        If bolDiceHold(5) = True Then pbxD5.Image = DiceImage(bolRollD(5), intRollVals(5))
+        If bolDiceHold(6) = True Then pbxD6.Image = DiceImage(bolRollD(6), intRollVals(6))
         Application.DoEvents()
 
     End Sub

@@ -17,14 +17,14 @@ Partial Public Class cMsgBox
         'Add any initialization after the InitializeComponent() call
     End Sub
 
-    Dim pBoxStyle As Integer
+    Dim pBoxStyle As MsgStyle
     ''' <summary>
     ''' Set this before the form is shown, because colours are applied only once, in Load. Left
     ''' unset it is 0, which matches no case, so all three colours keep their default value.
     ''' </summary>
     Public Property BoxStyle() As MsgStyle
         Get
-            Return CType(pBoxStyle, MsgStyle)
+            Return pBoxStyle
         End Get
         Set(ByVal Value As MsgStyle)
             pBoxStyle = Value
@@ -122,6 +122,6 @@ Partial Public Class cMsgBox
             End If
         End Try
 
-        Return (img)
+        Return img
     End Function
 End Class
