@@ -321,7 +321,7 @@ Public Class Form1
     ''' Puts a picture button at the same bounds, wires it to the same click handler, and hides the
     ''' original. The images are ButtonName + "Up.gif" and ButtonName + "Dn.gif".
     ''' </summary>
-    Private Function MakeButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As System.EventHandler) As Button
+    Private Sub MakeButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As System.EventHandler)
         Dim pbtn As New PictureButton
         Dim btnDown As String
         Dim btnUp As String
@@ -344,8 +344,8 @@ Public Class Form1
         ' Finish
         pbtn.BringToFront()
         btn.Hide()
-    End Function
-    Private Function MakePassButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As System.EventHandler) As Button
+    End Sub
+    Private Sub MakePassButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As System.EventHandler)
         Dim btnDown As String
         Dim btnUp As String
 
@@ -368,7 +368,7 @@ Public Class Form1
         ' Finish
         passbtn.BringToFront()
         btn.Hide()
-    End Function
+    End Sub
 
     Private Sub MakeMenuButton(ByVal btn As Button)
         Dim pbtn As New PictureButton()
@@ -2037,12 +2037,12 @@ Public Class Form1
     ''' <summary>
     ''' Shows a modal message box at (4, 236) with the given style.
     ''' </summary>
-    Private Function gMsgBox(ByVal strMessage As String, Optional ByVal MsgStyle As gMsgStyle = gMsgStyle.Information) As Integer
+    Private Sub gMsgBox(ByVal strMessage As String, Optional ByVal MsgStyle As gMsgStyle = gMsgStyle.Information)
         Dim cMB As New cMsgBox
         cMB.Location = New System.Drawing.Point(4, 236)
         cMB.BoxStyle = MsgStyle
         cMB.TextBox1.Text = strMessage
         cMB.ShowDialog()
         cMB.Dispose()
-    End Function
+    End Sub
 End Class

@@ -80,7 +80,7 @@ Partial Public Class cMsgBox
     ''' For ButtonName "btnL" the images are "btnLUp.gif" (normal) and "btnLDn.gif" (pressed).
     ''' btnClick goes on the new button, since the original one is hidden.
     ''' </summary>
-    Private Function MakeButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As EventHandler) As Button
+    Private Sub MakeButton(ByVal btn As Button, ByVal ButtonName As String, ByVal ShowBtnTxt As Boolean, ByVal btnClick As EventHandler)
 
 
         Dim p As PictureButton = New PictureButton
@@ -100,8 +100,7 @@ Partial Public Class cMsgBox
         AddHandler p.Click, btnClick
         p.BringToFront()
         btn.Hide()
-        Return Nothing
-    End Function
+    End Sub
     Private Function LoadResourceImage(ByVal FileName As String) As Image
         ' Resource names take the "Farkle." prefix, e.g. "Farkle.btnLUp.gif".
         Dim sFullResName As String = "Farkle." & FileName
